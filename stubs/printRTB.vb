@@ -1,0 +1,26 @@
+' Stands in for the outside library "library": a rich text box that prints its own text.
+Public Class printRTB
+    Inherits RichTextBox
+
+    ''' <summary>
+    ''' Prints the text on doc's printer within its margins, page by page, each line in its own font
+    ''' size.
+    ''' </summary>
+    Public Sub PrintRichTextContents(ByVal doc As PrintDocument)
+        Dim pages As System.Collections.Generic.List(Of System.Collections.Generic.List(Of System.Collections.Generic.KeyValuePair(Of String, Font))) = Nothing
+        Dim pageIndex As Integer = 0
+        AddHandler doc.PrintPage,
+            Sub(sender As Object, e As PrintPageEventArgs)
+                ' The page's units are hundredths of an inch, and a point is a 72nd.
+                If pages Is Nothing Then pages = pageLines.paginate(Me, e.MarginBounds.Height * 72 / 100)
+                Dim y As Single = e.MarginBounds.Top
+                For Each line In pages(pageIndex)
+                    e.Graphics.DrawString(line.Key, line.Value, Brushes.Black, e.MarginBounds.Left, y)
+                    y += line.Value.SizeInPoints * 100 / 72
+                Next
+                pageIndex += 1
+                e.HasMorePages = pageIndex < pages.Count
+            End Sub
+        doc.Print()
+    End Sub
+End Class

@@ -1,0 +1,57 @@
+Imports System.Text.RegularExpressions
+Imports WindowsApplication1.My.MyProject
+
+''' <summary>
+''' Starts each test on a new main window, as the program opens it, and reads the worksheet back.
+''' </summary>
+Public MustInherit Class programTest
+    <SetUp>
+    Public Sub startProgram()
+        ' A new start of the program has generated nothing yet.
+        WindowsApplication1.pmQuesType.totalQuestions = 0
+        Forms.fLargePreview = Nothing
+        Forms.fHeader = Nothing
+        Forms.fPreview = Nothing
+        WindowsApplication1.My.Settings.Reset()
+        Forms.fPreview.Show()
+        Application.DoEvents()
+    End Sub
+
+    <TearDown>
+    Public Sub closeProgram()
+        Forms.fPreview.Close()
+    End Sub
+
+    ''' <summary>The problems of the shown worksheet by their numbers.</summary>
+    Protected Function problems() As Dictionary(Of Integer, String)
+        Dim found As New Dictionary(Of Integer, String)
+        For Each m As Match In Regex.Matches(Forms.fPreview.questionPreview.Text, "(\d+)\. ([-+|()\d ]+?)(?=\s+\d+\. |\s*$)", RegexOptions.Multiline)
+            found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
+        Next
+        Return found
+    End Function
+
+    ''' <summary>The answer key of the shown worksheet by problem number.</summary>
+    Protected Function answerKey() As Dictionary(Of Integer, String)
+        Dim found As New Dictionary(Of Integer, String)
+        For Each m As Match In Regex.Matches(Forms.fPreview.answerPreview.Text, "^\s*(\d+)\. (\S+)$", RegexOptions.Multiline)
+            found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
+        Next
+        Return found
+    End Function
+
+    ''' <summary>The value of a problem such as "|-3| - (-4) + 5", worked left to right.</summary>
+    Protected Shared Function valueOf(ByVal problem As String) As Integer
+        Dim total As Integer = 0
+        Dim sign As Integer = 1
+        For Each token As String In problem.Split(" "c)
+            If token = "+" Or token = "-" Then
+                sign = IIf(token = "+", 1, -1)
+            Else
+                Dim number As Integer = CInt(token.Trim("|"c, "("c, ")"c))
+                total += sign * IIf(token.StartsWith("|"), Math.Abs(number), number)
+            End If
+        Next
+        Return total
+    End Function
+End Class
