@@ -177,9 +177,9 @@ Module pmCreateForm
                         End If
                     Else
                         ' Single-digit numbers get a leading space so the periods line up. Column
-                        ' 1 is padded to 34 characters so column 2 starts in the same place, which
-                        ' only works while the text fits in 34 characters.
-                        .questionPreview.AppendText(IIf(col1ProblemIndex + 1 < 10, " ", "") & col1ProblemIndex + 1 & "." & Space(1) & pmMultiForm.wsQues(formNumber)(col1ProblemIndex) & Space(34 - Len(pmMultiForm.wsQues(formNumber)(col1ProblemIndex))) & IIf(col2ProblemIndex + 1 < 10, " ", "") & col2ProblemIndex + 1 & "." & Space(1) & pmMultiForm.wsQues(formNumber)(col2ProblemIndex) & IIf(.multChoice.Checked = True, vbLf & vbLf, vbLf))
+                        ' 1 is padded to 34 characters so column 2 starts in the same place. A longer
+                        ' problem keeps one space before column 2.
+                        .questionPreview.AppendText(IIf(col1ProblemIndex + 1 < 10, " ", "") & col1ProblemIndex + 1 & "." & Space(1) & pmMultiForm.wsQues(formNumber)(col1ProblemIndex) & Space(Math.Max(1, 34 - Len(pmMultiForm.wsQues(formNumber)(col1ProblemIndex)))) & IIf(col2ProblemIndex + 1 < 10, " ", "") & col2ProblemIndex + 1 & "." & Space(1) & pmMultiForm.wsQues(formNumber)(col2ProblemIndex) & IIf(.multChoice.Checked = True, vbLf & vbLf, vbLf))
                         If fPreview.multChoice.Checked = True Then
                             .questionPreview.AppendText(Space(5) & "[A] " & pmMultiForm.wsAnswerPos(formNumber)(col1ProblemIndex)(0) & Space(34 - Len(pmMultiForm.wsAnswerPos(formNumber)(col1ProblemIndex)(0))) & "[A] " & pmMultiForm.wsAnswerPos(formNumber)(col2ProblemIndex)(0) & vbLf)
                             .questionPreview.AppendText(Space(5) & "[B] " & pmMultiForm.wsAnswerPos(formNumber)(col1ProblemIndex)(1) & Space(34 - Len(pmMultiForm.wsAnswerPos(formNumber)(col1ProblemIndex)(1))) & "[B] " & pmMultiForm.wsAnswerPos(formNumber)(col2ProblemIndex)(1) & vbLf)
