@@ -618,7 +618,6 @@ Partial Class fPreview
         Me.addition.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.addition.Checked = True
         Me.addition.CheckState = My.MySettings.Default.keepAddChecked
-        Me.addition.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "keepAddChecked", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.addition.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", My.MySettings.Default, "keepAddChecked", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.addition.Location = New System.Drawing.Point(15, 143)
         Me.addition.Name = "addition"

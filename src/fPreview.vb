@@ -21,7 +21,7 @@ Public Class fPreview
         preview.Enabled = True
 
         ' There is one page-number step per form version.
-        pageNum.Maximum = Val(numForms.SelectedItem)
+        pageNum.Maximum = Val(numForms.Text)
         questionPreview.Clear()
         answerPreview.Clear()
         cbQuestnum.Clear()
@@ -399,8 +399,8 @@ Public Class fPreview
 
         If Val(numQuest.Text) > Convert.ToDouble(maxProblems.Value) Then
             ' Pages needed for the questions. For example, 20 questions at 14 per page gives
-            ' truncate(20 / 14) + 1 = 2.
-            totalPagez.Text = Math.Truncate(Val(numQuest.Text) / Convert.ToDouble(maxProblems.Value)) + 1
+            ' ceiling(20 / 14) = 2, and 28 gives 2.
+            totalPagez.Text = Math.Ceiling(Val(numQuest.Text) / Convert.ToDouble(maxProblems.Value))
         ElseIf Val(numQuest.Text) > 0 And Val(numQuest.Text) <= Convert.ToDouble(maxProblems.Value) Then
             totalPagez.Text = "1"
         Else
@@ -551,8 +551,8 @@ Public Class fPreview
             Me.Width = 763
             printFile.Enabled = True
             saveOneOnly.Enabled = True
-            ' Index 0 is "1" form. Save All is offered only when more than one form exists.
-            If numForms.SelectedIndex > 0 Then
+            ' Save All is offered only when more than one form exists.
+            If Val(numForms.Text) > 1 Then
                 saveAllButton.Enabled = True
             End If
             preview.ToolTipText = "Change parameters"

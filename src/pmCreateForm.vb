@@ -200,6 +200,9 @@ Module pmCreateForm
                         ' the rest of the page.
                         .questionPreview.SelectionFont = New Font(.questionPreview.Font.FontFamily, 721 - leadSpace)
                     End If
+                    ' Text appended after a spacing line keeps the box's own font, not the spacing size.
+                    .questionPreview.Select(.questionPreview.TextLength, 0)
+                    .questionPreview.SelectionFont = .questionPreview.Font
                     If .separator.Checked = True And i < index + vCalibrationLines - 1 Then
                         .questionPreview.AppendText("_______________________________________________________________________" & vbLf)
                     End If

@@ -27,9 +27,9 @@ Dim tempAnswer As Decimal
 Public Sub multiForm()
     Dim a As Integer = 0
 
-    ' Val yields 0 for an empty or non-numeric item, and then no form is built, though the first
-    ' form is still requested below.
-    numberOfForms = Val(fPreview.numForms.SelectedItem) ' Picking number of forms
+    ' The number is read from the box's text, picked or typed. Val yields 0 for empty or
+    ' non-numeric text, and then no form is built, though the first form is still requested below.
+    numberOfForms = Val(fPreview.numForms.Text) ' Picking number of forms
 
     For i As Integer = 0 To numberOfForms - 1
         ReDim Preserve wsAnswerPos(i)

@@ -12,6 +12,9 @@ Public MustInherit Class programTest
         Forms.fLargePreview = Nothing
         Forms.fHeader = Nothing
         Forms.fPreview = Nothing
+        ' Each test starts from the default settings. Mono resets only the settings it has loaded, and
+        ' Save loads them all.
+        WindowsApplication1.My.Settings.Save()
         WindowsApplication1.My.Settings.Reset()
         Forms.fPreview.Show()
         Application.DoEvents()

@@ -1,5 +1,6 @@
 Imports WindowsApplication1.My.MyProject
 
+''' <summary>One test for each job, run through the program's own controls.</summary>
 <TestFixture>
 Public Class jobsTests
     Inherits programTest
@@ -11,6 +12,42 @@ Public Class jobsTests
             Assert.IsTrue(.addition.Checked And .subtraction.Checked And .positive.Checked And .negative.Checked)
             Assert.AreEqual(10, .maxNumber.Value)
             Assert.IsNotNull(.GroupBox2.BackgroundImage)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub problemMixCountsQuestionsAndPages()
+        With Forms.fPreview
+            .twoTerms.Checked = True
+            Assert.IsTrue(.twoTermsCount.Enabled)
+            Assert.AreEqual(1, .twoTermsCount.Value)
+            .twoTermsCount.Value = 20
+            .threeTerms.Checked = True
+            .threeTermsCount.Value = 8
+            Assert.AreEqual("28", .numQuest.Text)
+            Assert.AreEqual("2", .totalPagez.Text)
+            .twoTerms.Checked = False
+            Assert.IsFalse(.twoTermsCount.Enabled)
+            Assert.AreEqual(0, .twoTermsCount.Value)
+            Assert.AreEqual("8", .numQuest.Text)
+            Assert.AreEqual("1", .totalPagez.Text)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub problemOptionsSetPageMaximumAndCaptions()
+        With Forms.fPreview
+            Assert.AreEqual(14, .maxProblems.Maximum)
+            .openEnded.Checked = True
+            Assert.AreEqual(30, .maxProblems.Maximum)
+            Assert.AreEqual(30, .maxProblems.Value)
+            .maxProblems.DownButton()
+            Assert.AreEqual(28, .maxProblems.Value)
+            .verticalNumbering.Checked = True
+            Assert.AreEqual("Uncheck for horizontal numbering", .verticalNumbering.Text)
+            .numForms.SelectedIndex = 1
+            .toggleQuestions.Checked = False
+            StringAssert.StartsWith("You need to toggle", .warnings.Text)
         End With
     End Sub
 
@@ -33,5 +70,65 @@ Public Class jobsTests
         Next
         Assert.AreEqual(3, shown.Values.Where(Function(p) p.Split(" "c).Length = 3).Count())
         Assert.AreEqual(2, shown.Values.Where(Function(p) p.Split(" "c).Length = 5).Count())
+    End Sub
+
+    <Test>
+    Public Sub severalFormsHoldTheSameProblemsInTheirOwnOrder()
+        With Forms.fPreview
+            .openEnded.Checked = True
+            .fourTerms.Checked = True
+            .fourTermsCount.Value = 12
+            .numForms.SelectedIndex = 2
+            Assert.IsTrue(.toggleQuestions.Checked)
+            .generateForms.PerformClick()
+            Dim firstForm = problems()
+            Dim orders As New List(Of String)
+            For form As Integer = 1 To 3
+                .pageNum.Value = form
+                Dim shown = problems()
+                Dim key = answerKey()
+                CollectionAssert.AreEquivalent(firstForm.Values, shown.Values)
+                For Each number In shown.Keys
+                    Assert.AreEqual(valueOf(shown(number)).ToString(), key(number), shown(number))
+                Next
+                orders.Add(String.Join(",", shown.Values))
+            Next
+            CollectionAssert.AllItemsAreUnique(orders)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub previewShowsTheScrolledForm()
+        With Forms.fPreview
+            .twoTerms.Checked = True
+            .twoTermsCount.Value = 10
+            .numForms.SelectedIndex = 1
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+            Assert.IsTrue(.panelPreview.Visible)
+            Assert.AreEqual("Back", .preview.Text)
+            Assert.IsTrue(.saveAllButton.Enabled)
+            Dim firstForm As String = .userViewQuestions.Text
+            .pageNum.Value = 2
+            Assert.AreEqual(.questionPreview.Text.Trim(), .userViewQuestions.Text.Trim())
+            Assert.AreNotEqual(firstForm, .userViewQuestions.Text)
+            .preview.PerformClick()
+            Assert.IsFalse(.panelPreview.Visible)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub largePreviewShowsTheCurrentForm()
+        With Forms.fPreview
+            .threeTerms.Checked = True
+            .threeTermsCount.Value = 4
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+            .largePreview.PerformClick()
+            Assert.IsTrue(Forms.fLargePreview.Visible)
+            Assert.AreEqual("Large Preview", Forms.fLargePreview.Text)
+            Assert.AreEqual(.questionPreview.Text.Trim(), Forms.fLargePreview.largePreviewQuestions.Text.Trim())
+            Assert.AreEqual(.answerPreview.Text.Trim(), Forms.fLargePreview.largePreviewAnswers.Text.Trim())
+        End With
     End Sub
 End Class
