@@ -113,7 +113,6 @@ Partial Class fPreview
         '
         Me.openEnded.AutoSize = True
         Me.openEnded.BackColor = System.Drawing.Color.Transparent
-        Me.openEnded.Checked = My.MySettings.Default.keepChoice
         Me.openEnded.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "keepChoice", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.openEnded.Location = New System.Drawing.Point(12, 33)
         Me.openEnded.Name = "openEnded"

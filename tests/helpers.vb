@@ -25,6 +25,29 @@ Public MustInherit Class programTest
         Forms.fPreview.Close()
     End Sub
 
+    ''' <summary>
+    ''' Answers the next modal dialog from a timer, as a user would, by clicking its button with this
+    ''' text, and returns a list that then holds the dialog's title.
+    ''' </summary>
+    Protected Function answerNextDialog(ByVal buttonText As String) As List(Of String)
+        Dim answered As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms
+                    Dim button = If(open.Modal, open.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = buttonText), Nothing)
+                    If button IsNot Nothing Then
+                        timer.Stop()
+                        answered.Add(open.Text)
+                        button.PerformClick()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Return answered
+    End Function
+
     ''' <summary>The problems of the shown worksheet by their numbers.</summary>
     Protected Function problems() As Dictionary(Of Integer, String)
         Dim found As New Dictionary(Of Integer, String)

@@ -132,3 +132,132 @@ Public Class jobsTests
         End With
     End Sub
 End Class
+
+<TestFixture>
+Public Class headerAndSettingsJobsTests
+    Inherits programTest
+
+    <Test>
+    Public Sub headerPutsTitleInstructionsAndDateOnTheWorksheet()
+        With Forms.fPreview
+            .twoTerms.Checked = True
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+            .createHeader.PerformClick()
+        End With
+        With Forms.fHeader
+            Assert.IsTrue(.Visible)
+            .title.Text = "Integer Review"
+            Assert.AreEqual("36", .titleCount.Text)
+            .instructions.Text = "Show your work."
+            Assert.AreEqual("60", .instructionCount.Text)
+            .DandP.Checked = True
+            .newStandard.Text = "7.NS.1"
+            .addStandard.PerformClick()
+            .stateStandards.SelectedIndex = 0
+            Assert.AreEqual("Integer Review 7.NS.1", .title.Text)
+            .clear.PerformClick()
+            Assert.AreEqual("", .title.Text)
+            Assert.AreEqual(-1, .stateStandards.SelectedIndex)
+            .title.Text = "Integer Review"
+            .ok.PerformClick()
+            Assert.IsFalse(.Visible)
+        End With
+        Dim lines = Forms.fPreview.questionPreview.Lines
+        StringAssert.StartsWith("Date:___/___/______    Period:___", lines(0))
+        Assert.AreEqual("Integer Review", lines(2).Trim())
+        Assert.AreEqual("Show your work.", lines(4))
+        StringAssert.Contains("Integer Review", Forms.fPreview.userViewQuestions.Text)
+    End Sub
+
+    <Test>
+    Public Sub clearEmptiesPreviewsAndTermChoices()
+        With Forms.fPreview
+            .twoTerms.Checked = True
+            .threeTerms.Checked = True
+            .maxNumber.Value = 20
+            .numForms.SelectedIndex = 2
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+            .clear.PerformClick()
+            Assert.AreEqual("", .questionPreview.Text)
+            Assert.AreEqual("", .userViewQuestions.Text)
+            Assert.IsFalse(.twoTerms.Checked Or .threeTerms.Checked)
+            Assert.AreEqual("0", .numQuest.Text)
+            Assert.AreEqual("1", .numForms.Text)
+            Assert.AreEqual(10, .maxNumber.Value)
+            Assert.AreEqual("Preview", .preview.Text)
+            Assert.IsFalse(.panelPreview.Visible)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub mouseTipsFollowHintsAndOptionBoxesShowTheirImages()
+        With Forms.fPreview
+            Assert.IsTrue(.ToolTip1.Active)
+            .hints.Checked = True
+            Assert.IsFalse(.ToolTip1.Active)
+            Assert.AreEqual("Turn on mouse tips", .hints.Text)
+            .hints.Checked = False
+            Assert.IsTrue(.ToolTip1.Active)
+            Assert.AreEqual("Turn off mouse tips", .hints.Text)
+            Dim pressed = WindowsApplication1.My.Resources.grayButtonPress.GetPixel(0, 0)
+            Dim hover = WindowsApplication1.My.Resources.grayButtonLinear.GetPixel(0, 0)
+            .separator.Checked = True
+            Assert.AreEqual(pressed, DirectCast(.separator.BackgroundImage, Drawing.Bitmap).GetPixel(0, 0))
+            .separator.Checked = False
+            Assert.IsNull(.separator.BackgroundImage)
+            ' The pointer moving onto the box.
+            GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.separator, {EventArgs.Empty})
+            Assert.AreEqual(hover, DirectCast(.separator.BackgroundImage, Drawing.Bitmap).GetPixel(0, 0))
+        End With
+    End Sub
+
+    <Test>
+    Public Sub choicesAndHeaderComeBackAtTheNextStart()
+        With Forms.fPreview
+            .openEnded.Checked = True
+            .addition.Checked = False
+            .hints.Checked = True
+            .maxNumber.Value = 25
+            ' A click on a box sets its CheckState, which the settings are bound to.
+            .zeroOption.CheckState = CheckState.Checked
+            .verticalNumbering.CheckState = CheckState.Checked
+            .createHeader.PerformClick()
+        End With
+        With Forms.fHeader
+            .title.Text = "Integer Review"
+            .instructions.Text = "Show your work."
+            .DandP.CheckState = CheckState.Checked
+            .newStandard.Text = "7.NS.1"
+            .addStandard.PerformClick()
+            .ok.PerformClick()
+        End With
+        Forms.fPreview.Close()
+        ' The next start reads the saved settings into new windows.
+        Forms.fHeader = Nothing
+        Forms.fPreview = Nothing
+        WindowsApplication1.My.Settings.Reload()
+        Forms.fPreview.Show()
+        Application.DoEvents()
+        With Forms.fPreview
+            Assert.IsTrue(.openEnded.Checked)
+            Assert.IsFalse(.multChoice.Checked)
+            Assert.AreEqual(30, .maxProblems.Maximum)
+            Assert.IsFalse(.addition.Checked)
+            Assert.IsTrue(.subtraction.Checked)
+            Assert.IsTrue(.hints.Checked)
+            Assert.IsFalse(.ToolTip1.Active)
+            Assert.AreEqual(25, .maxNumber.Value)
+            Assert.IsTrue(.zeroOption.Checked)
+            Assert.IsTrue(.verticalNumbering.Checked)
+            .createHeader.PerformClick()
+        End With
+        With Forms.fHeader
+            Assert.AreEqual("Integer Review", .title.Text)
+            Assert.AreEqual("Show your work.", .instructions.Text)
+            Assert.IsTrue(.DandP.Checked)
+            CollectionAssert.AreEqual({"7.NS.1"}, .stateStandards.Items)
+        End With
+    End Sub
+End Class

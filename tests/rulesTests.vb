@@ -113,3 +113,56 @@ Public Class rulesTests
         End With
     End Sub
 End Class
+
+<TestFixture>
+Public Class headerRulesTests
+    Inherits programTest
+
+    <SetUp>
+    Public Sub openHeader()
+        Forms.fPreview.createHeader.PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub emptyStandardIsRefused()
+        With Forms.fHeader
+            .newStandard.Text = ""
+            Dim dialog = answerNextDialog("OK")
+            .addStandard.PerformClick()
+            Assert.AreEqual(1, dialog.Count)
+            Assert.AreEqual(0, .stateStandards.Items.Count)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub standardIsRemovedOnConfirmationButTheLastIsKept()
+        With Forms.fHeader
+            For Each standard In {"7.NS.1", "7.NS.2"}
+                .newStandard.Text = standard
+                .addStandard.PerformClick()
+            Next
+            .stateStandards.SelectedIndex = 0
+            Dim dialog = answerNextDialog("Yes")
+            .RemoveStandardToolStripMenuItem.PerformClick()
+            Assert.AreEqual(1, dialog.Count)
+            CollectionAssert.AreEqual({"7.NS.2"}, .stateStandards.Items)
+            Assert.AreEqual("", .title.Text)
+            .stateStandards.SelectedIndex = 0
+            dialog = answerNextDialog("OK")
+            .RemoveStandardToolStripMenuItem.PerformClick()
+            Assert.AreEqual(1, dialog.Count)
+            CollectionAssert.AreEqual({"7.NS.2"}, .stateStandards.Items)
+        End With
+    End Sub
+
+    <Test>
+    Public Sub joinedTitleKeepsWithin50Characters()
+        With Forms.fHeader
+            .newStandard.Text = "Standard 7.NS.1"
+            .addStandard.PerformClick()
+            .title.Text = "Adding and subtracting integers, week of the exam"
+            .stateStandards.SelectedIndex = 0
+            Assert.AreEqual("Adding and subtracting integers, w Standard 7.NS.1", .title.Text)
+        End With
+    End Sub
+End Class
