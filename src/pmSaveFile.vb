@@ -55,7 +55,7 @@ Public Sub save(ByVal saveType As Integer)
                 pdfClass.toPDF(fPreview.questionPreview, 0.5, 0.5, 0.5, 0.5, 8.5, 11, "", "", wsName)
 
 
-                fPreview.saveAllButton.Enabled = IIf(fPreview.numForms.SelectedIndex > 1, True, False)
+                fPreview.saveAllButton.Enabled = IIf(Val(fPreview.numForms.Text) > 1, True, False)
                 fPreview.saveOneOnly.Enabled = True
 
 

@@ -26,10 +26,10 @@ Public MustInherit Class programTest
     End Sub
 
     ''' <summary>
-    ''' Answers the next modal dialog from a timer, as a user would, by clicking its button with this
-    ''' text, and returns a list that then holds the dialog's title.
+    ''' Answers the next modal dialog from a timer, as a user would: fill, when given, fills it in, then
+    ''' its button with this text is clicked. Returns a list that then holds the dialog's title.
     ''' </summary>
-    Protected Function answerNextDialog(ByVal buttonText As String) As List(Of String)
+    Protected Function answerNextDialog(ByVal buttonText As String, Optional ByVal fill As Action(Of Form) = Nothing) As List(Of String)
         Dim answered As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
@@ -39,6 +39,7 @@ Public MustInherit Class programTest
                     If button IsNot Nothing Then
                         timer.Stop()
                         answered.Add(open.Text)
+                        If fill IsNot Nothing Then fill(open)
                         button.PerformClick()
                         Exit For
                     End If
@@ -48,22 +49,30 @@ Public MustInherit Class programTest
         Return answered
     End Function
 
-    ''' <summary>The problems of the shown worksheet by their numbers.</summary>
-    Protected Function problems() As Dictionary(Of Integer, String)
+    ''' <summary>The problems of the shown worksheet, or of a worksheet's text, by their numbers.</summary>
+    Protected Function problems(Optional ByVal text As String = Nothing) As Dictionary(Of Integer, String)
         Dim found As New Dictionary(Of Integer, String)
-        For Each m As Match In Regex.Matches(Forms.fPreview.questionPreview.Text, "(\d+)\. ([-+|()\d ]+?)(?=\s+\d+\. |\s*$)", RegexOptions.Multiline)
+        For Each m As Match In Regex.Matches(If(text, Forms.fPreview.questionPreview.Text), "(\d+)\. ([-+|()\d ]+?)(?=\s+\d+\. |\s*$)", RegexOptions.Multiline)
             found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
         Next
         Return found
     End Function
 
-    ''' <summary>The answer key of the shown worksheet by problem number.</summary>
-    Protected Function answerKey() As Dictionary(Of Integer, String)
+    ''' <summary>The answer key of the shown worksheet, or of a key's text, by problem number.</summary>
+    Protected Function answerKey(Optional ByVal text As String = Nothing) As Dictionary(Of Integer, String)
         Dim found As New Dictionary(Of Integer, String)
-        For Each m As Match In Regex.Matches(Forms.fPreview.answerPreview.Text, "^\s*(\d+)\. (\S+)$", RegexOptions.Multiline)
+        For Each m As Match In Regex.Matches(If(text, Forms.fPreview.answerPreview.Text), "^\s*(\d+)\. (\S+)$", RegexOptions.Multiline)
             found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
         Next
         Return found
+    End Function
+
+    ''' <summary>The text of each page of a PDF file, as pdftotext reads it.</summary>
+    Protected Shared Function pdfPages(ByVal fileName As String) As String()
+        Dim reader = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & fileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text As String = reader.StandardOutput.ReadToEnd()
+        reader.WaitForExit()
+        Return text.TrimEnd(ChrW(12)).Split(ChrW(12))
     End Function
 
     ''' <summary>The value of a problem such as "|-3| - (-4) + 5", worked left to right.</summary>

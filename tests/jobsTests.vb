@@ -261,3 +261,64 @@ Public Class headerAndSettingsJobsTests
         End With
     End Sub
 End Class
+
+<TestFixture>
+Public Class saveAndPrintJobsTests
+    Inherits programTest
+
+    Private folder As String
+
+    <SetUp>
+    Public Sub generateTwoForms()
+        folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(folder)
+        Forms.fHeader.title.Text = "Integer Review"
+        With Forms.fPreview
+            .openEnded.Checked = True
+            .threeTerms.Checked = True
+            .threeTermsCount.Value = 8
+            .numForms.SelectedIndex = 1
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+        End With
+    End Sub
+
+    <TearDown>
+    Public Sub removeFolder()
+        IO.Directory.Delete(folder, True)
+    End Sub
+
+    Private Function saveAs(ByVal fileName As String) As Action(Of Form)
+        Return Sub(dialog) dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = IO.Path.Combine(folder, fileName)
+    End Function
+
+    ''' <summary>The PDF holds the shown form's title and problems, in order, then its answer key.</summary>
+    Private Sub assertPdfHoldsShownForm(ByVal fileName As String)
+        Dim pages = pdfPages(IO.Path.Combine(folder, fileName))
+        Dim questions = String.Join(vbLf, pages.Take(pages.Length - 1))
+        StringAssert.Contains("Integer Review", questions)
+        CollectionAssert.AreEqual(problems(), problems(questions))
+        CollectionAssert.AreEqual(answerKey(), answerKey(pages.Last()))
+    End Sub
+
+    <Test>
+    Public Sub saveOnlyWritesTheShownFormAndItsKey()
+        Forms.fPreview.pageNum.Value = 2
+        Dim dialog = answerNextDialog("Save", saveAs("quiz.pdf"))
+        Forms.fPreview.saveOneOnly.PerformClick()
+        Assert.AreEqual({"Save As"}, dialog)
+        assertPdfHoldsShownForm("quiz.pdf")
+        Assert.AreEqual(1, IO.Directory.GetFiles(folder).Length)
+    End Sub
+
+    <Test>
+    Public Sub saveAllWritesOneFileAForm()
+        answerNextDialog("Save", saveAs("quiz.pdf"))
+        Forms.fPreview.saveAllButton.PerformClick()
+        Assert.IsTrue(Forms.fPreview.saveAllButton.Enabled)
+        For form As Integer = 1 To 2
+            Forms.fPreview.pageNum.Value = form
+            assertPdfHoldsShownForm("quiz " & form & ".pdf")
+        Next
+    End Sub
+End Class
