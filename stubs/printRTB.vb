@@ -11,8 +11,11 @@ Public Class printRTB
         Dim pageIndex As Integer = 0
         AddHandler doc.PrintPage,
             Sub(sender As Object, e As PrintPageEventArgs)
-                ' The page's units are hundredths of an inch, and a point is a 72nd.
+                ' The page's units are hundredths of an inch, and a point is a 72nd. Mono's printing
+                ' draws each of those units, and each point of a font, a 72nd of an inch wide, so the
+                ' drawing is scaled back by 72 / 100.
                 If pages Is Nothing Then pages = pageLines.paginate(Me, e.MarginBounds.Height * 72 / 100)
+                e.Graphics.ScaleTransform(72 / 100, 72 / 100)
                 Dim y As Single = e.MarginBounds.Top
                 For Each line In pages(pageIndex)
                     e.Graphics.DrawString(line.Key, line.Value, Brushes.Black, e.MarginBounds.Left, y)

@@ -322,3 +322,62 @@ Public Class saveAndPrintJobsTests
         Next
     End Sub
 End Class
+
+<TestFixture>
+Public Class printJobTests
+    Inherits programTest
+
+    ''' <summary>The folder that cups-pdf writes its PDF files to, as its settings name it.</summary>
+    Private Shared Function printedFolder() As String
+        Dim out = IO.File.ReadAllLines("/etc/cups/cups-pdf.conf").First(Function(line) line.StartsWith("Out "))
+        Return out.Substring(4).Trim().Replace("${HOME}", Environment.GetEnvironmentVariable("HOME"))
+    End Function
+
+    Private Shared Function printedFiles() As String()
+        Return If(IO.Directory.Exists(printedFolder()), IO.Directory.GetFiles(printedFolder(), "*.pdf"), {})
+    End Function
+
+    <SetUp>
+    Public Sub generateAndPreview()
+        With Forms.fPreview
+            .openEnded.Checked = True
+            .twoTerms.Checked = True
+            .twoTermsCount.Value = 8
+            .generateForms.PerformClick()
+            .preview.PerformClick()
+        End With
+    End Sub
+
+    <Test>
+    Public Sub printWritesTheShownFormAndItsKey()
+        Dim before = printedFiles()
+        Dim dialog = answerNextDialog("OK")
+        Forms.fPreview.printFile.PerformClick()
+        Assert.AreEqual({"Print"}, dialog)
+        Dim printed As String = Nothing
+        Dim waited = Stopwatch.StartNew()
+        Do While printed Is Nothing And waited.Elapsed.TotalSeconds < 60
+            Threading.Thread.Sleep(500)
+            printed = printedFiles().Except(before).FirstOrDefault(Function(f) pdfPages(f).Length > 1)
+        Loop
+        Assert.IsNotNull(printed, "no PDF from the printer")
+        Dim pages = pdfPages(printed)
+        ' The whole width of the worksheet is on the page.
+        StringAssert.Contains("Name:______________________", pages.First())
+        CollectionAssert.AreEqual(problems(), problems(pages.First()))
+        CollectionAssert.AreEqual(answerKey(), answerKey(pages.Last()))
+    End Sub
+
+    <Test>
+    Public Sub cancelledPrintPrintsNothingAndRebuildsThePreview()
+        Dim before = printedFiles()
+        Dim shown = problems()
+        answerNextDialog("Cancel")
+        Forms.fPreview.printFile.PerformClick()
+        Threading.Thread.Sleep(3000)
+        CollectionAssert.AreEquivalent(before, printedFiles())
+        ' Rebuilt without the answer key that was appended for printing.
+        CollectionAssert.AreEqual(shown, problems())
+        Assert.IsTrue(Forms.fPreview.printFile.Enabled)
+    End Sub
+End Class
