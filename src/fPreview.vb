@@ -493,7 +493,8 @@ Public Class fPreview
     End Sub
 
     Private Sub ToolStripLabel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripLabel1.Click
-        System.Diagnostics.Process.Start("http://www.ralnonix.example")
+        ' The address is handed to the desktop's opener, as Mono cannot open an address by itself.
+        System.Diagnostics.Process.Start("xdg-open", "http://www.ralnonix.example")
     End Sub
 
     Private Sub CheckBox_CheckChanged(ByVal sender As Object, ByVal e As System.EventArgs)

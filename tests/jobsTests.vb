@@ -381,3 +381,31 @@ Public Class printJobTests
         Assert.IsTrue(Forms.fPreview.printFile.Enabled)
     End Sub
 End Class
+
+<TestFixture>
+Public Class websiteLinkJobTests
+    Inherits programTest
+
+    <Test>
+    Public Sub linkHandsItsAddressToTheDesktopsOpener()
+        ' A recording xdg-open comes first on the PATH, so no browser is started.
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        Dim opened = IO.Path.Combine(folder, "opened.txt")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & opened & """" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x """ & IO.Path.Combine(folder, "xdg-open") & """") With {.UseShellExecute = False}).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & path)
+        Try
+            Forms.fPreview.ToolStripLabel1.PerformClick()
+            Dim waited = Stopwatch.StartNew()
+            Do Until IO.File.Exists(opened) Or waited.Elapsed.TotalSeconds > 10
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.AreEqual("http://www.ralnonix.example", IO.File.ReadAllText(opened).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Sub
+End Class
