@@ -22,15 +22,15 @@ Public Class fPreview
 
         ' There is one page-number step per form version.
         pageNum.Maximum = Val(numForms.Text)
+        ' The page number is reset so a previously viewed version index does not carry over into
+        ' the new set. Its change rebuilds the old set, which is cleared next.
+        pageNum.Value = 1
         questionPreview.Clear()
         answerPreview.Clear()
         cbQuestnum.Clear()
         cbQuestype.Clear()
         questList.Clear()
 
-        ' The page number is reset so a previously viewed version index does not carry over into
-        ' the new set.
-        pageNum.Value = 1
         clear.Enabled = True
 
         questionType()

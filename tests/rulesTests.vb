@@ -101,6 +101,22 @@ Public Class rulesTests
     End Sub
 
     <Test>
+    Public Sub generatingAgainAfterScrollingReplacesThePreview()
+        With Forms.fPreview
+            .openEnded.Checked = True
+            .twoTerms.Checked = True
+            .twoTermsCount.Value = 6
+            .numForms.SelectedIndex = 1
+            .generateForms.PerformClick()
+            .pageNum.Value = 2
+            .generateForms.PerformClick()
+            Assert.AreEqual(1, .pageNum.Value)
+            Assert.AreEqual(6, problems().Count)
+            Assert.AreEqual(6, answerKey().Count)
+        End With
+    End Sub
+
+    <Test>
     Public Sub typedNumberOfFormsGivesThatManyForms()
         With Forms.fPreview
             .twoTerms.Checked = True
