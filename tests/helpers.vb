@@ -51,17 +51,18 @@ Public MustInherit Class programTest
 
     ''' <summary>The problems of the shown worksheet, or of a worksheet's text, by their numbers.</summary>
     Protected Function problems(Optional ByVal text As String = Nothing) As Dictionary(Of Integer, String)
-        Dim found As New Dictionary(Of Integer, String)
-        For Each m As Match In Regex.Matches(If(text, Forms.fPreview.questionPreview.Text), "(\d+)\. ([-+|()\d ]+?)(?=\s+\d+\. |\s*$)", RegexOptions.Multiline)
-            found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
-        Next
-        Return found
+        Return byNumber(If(text, Forms.fPreview.questionPreview.Text), "(\d+)\. ([-+|()\d ]+?)(?=\s+\d+\. |\s*$)")
     End Function
 
     ''' <summary>The answer key of the shown worksheet, or of a key's text, by problem number.</summary>
     Protected Function answerKey(Optional ByVal text As String = Nothing) As Dictionary(Of Integer, String)
+        Return byNumber(If(text, Forms.fPreview.answerPreview.Text), "^\s*(\d+)\. (\S+)$")
+    End Function
+
+    ''' <summary>Each match's second group by the number in its first; a number found twice fails.</summary>
+    Private Shared Function byNumber(ByVal text As String, ByVal pattern As String) As Dictionary(Of Integer, String)
         Dim found As New Dictionary(Of Integer, String)
-        For Each m As Match In Regex.Matches(If(text, Forms.fPreview.answerPreview.Text), "^\s*(\d+)\. (\S+)$", RegexOptions.Multiline)
+        For Each m As Match In Regex.Matches(text, pattern, RegexOptions.Multiline)
             found.Add(CInt(m.Groups(1).Value), m.Groups(2).Value)
         Next
         Return found
