@@ -6,7 +6,8 @@ Imports PdfSharp.Pdf
 Public Class toPDF
     ''' <summary>
     ''' Writes the box's text to fileName, each line in its own font size. Margins and page size are in
-    ''' inches; title and subject go into the document's information.
+    ''' inches; lines are not wrapped at the right margin. Title and subject go into the document's
+    ''' information.
     ''' </summary>
     Public Sub toPDF(ByVal box As RichTextBox, ByVal leftMargin As Double, ByVal rightMargin As Double, ByVal topMargin As Double, ByVal bottomMargin As Double, ByVal pageWidth As Double, ByVal pageHeight As Double, ByVal title As String, ByVal subject As String, ByVal fileName As String)
         If GlobalFontSettings.FontResolver Is Nothing Then
