@@ -17,8 +17,9 @@ Friend Module pageLines
             ' A line's size is that of its first character, or of its line break when it is blank. The
             ' last line may have neither, and keeps the box's font.
             Dim lineFont As Font = box.Font
-            If box.GetFirstCharIndexFromLine(i) < box.TextLength Then
-                box.Select(box.GetFirstCharIndexFromLine(i), 1)
+            Dim lineStart As Integer = box.GetFirstCharIndexFromLine(i)
+            If lineStart < box.TextLength Then
+                box.Select(lineStart, 1)
                 lineFont = If(box.SelectionFont, box.Font)
             End If
             Dim pieces() As String = lines(i).Split(ChrW(12))
