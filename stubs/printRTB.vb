@@ -13,8 +13,10 @@ Public Class printRTB
             Sub(sender As Object, e As PrintPageEventArgs)
                 ' The page's units are hundredths of an inch, and a point is a 72nd. Mono's printing
                 ' draws each of those units, and each point of a font, a 72nd of an inch wide, so the
-                ' drawing is scaled back by 72 / 100.
+                ' drawing is scaled back by 72 / 100. Mono keeps the page before's scale, so it is reset
+                ' first.
                 If pages Is Nothing Then pages = pageLines.paginate(Me, e.MarginBounds.Height * 72 / 100)
+                e.Graphics.ResetTransform()
                 e.Graphics.ScaleTransform(72 / 100, 72 / 100)
                 Dim y As Single = e.MarginBounds.Top
                 For Each line In pages(pageIndex)
