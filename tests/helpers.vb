@@ -68,12 +68,17 @@ Public MustInherit Class programTest
         Return found
     End Function
 
-    ''' <summary>The text of each page of a PDF file, as pdftotext reads it.</summary>
-    Protected Shared Function pdfPages(ByVal fileName As String) As String()
-        Dim reader = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & fileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    ''' <summary>The text of a PDF file, as pdftotext reads it with these options.</summary>
+    Protected Shared Function pdfText(ByVal fileName As String, ByVal options As String) As String
+        Dim reader = Process.Start(New ProcessStartInfo("pdftotext", options & " """ & fileName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim text As String = reader.StandardOutput.ReadToEnd()
         reader.WaitForExit()
-        Return text.TrimEnd(ChrW(12)).Split(ChrW(12))
+        Return text
+    End Function
+
+    ''' <summary>The text of each page of a PDF file, as pdftotext reads it.</summary>
+    Protected Shared Function pdfPages(ByVal fileName As String) As String()
+        Return pdfText(fileName, "-layout").TrimEnd(ChrW(12)).Split(ChrW(12))
     End Function
 
     ''' <summary>The value of a problem such as "|-3| - (-4) + 5", worked left to right.</summary>

@@ -367,8 +367,7 @@ Public Class printJobTests
         CollectionAssert.AreEqual(problems(), problems(pages.First()))
         CollectionAssert.AreEqual(answerKey(), answerKey(pages.Last()))
         ' Every page is drawn at one size: the key's "1." is as tall as the first page's.
-        Dim reader = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & printed & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim heights = Text.RegularExpressions.Regex.Matches(reader.StandardOutput.ReadToEnd(), "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">1\.</word>").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Val(m.Groups(2).Value) - Val(m.Groups(1).Value)).ToList()
+        Dim heights = Text.RegularExpressions.Regex.Matches(pdfText(printed, "-bbox"), "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">1\.</word>").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Val(m.Groups(2).Value) - Val(m.Groups(1).Value)).ToList()
         Assert.AreEqual(2, heights.Count)
         Assert.AreEqual(heights.First(), heights.Last(), 0.1)
     End Sub
