@@ -48,8 +48,9 @@ Public Class fHeader
             dummyTitle = title.Text
             title.Text = ""
             ' Setting Text from code is not limited by MaxLength, so a joined title that would pass 50
-            ' characters keeps only as much of the old title as leaves room for the standard.
-            overlength = IIf(Len(dummyTitle) + Len(stateStandards.Text) > 50, 50 - Len(dummyTitle) + Len(stateStandards.Text), 0)
+            ' characters, its joining space counted, keeps only as much of the old title as leaves
+            ' room for the standard.
+            overlength = IIf(Len(dummyTitle) + Len(stateStandards.Text) >= 50, 50 - Len(dummyTitle) + Len(stateStandards.Text), 0)
             If overlength > 0 Then
                 title.Text = dummyTitle.Substring(0, 50 - Len(stateStandards.Text) - 1) + " " + stateStandards.Text
             Else : title.Text = dummyTitle + " " & stateStandards.SelectedItem

@@ -179,6 +179,11 @@ Public Class headerRulesTests
             .title.Text = "Adding and subtracting integers, week of the exam"
             .stateStandards.SelectedIndex = 0
             Assert.AreEqual("Adding and subtracting integers, w Standard 7.NS.1", .title.Text)
+            ' The joining space counts: 35 and 15 characters would make 51.
+            .stateStandards.SelectedIndex = -1
+            .title.Text = "Adding and subtracting integer quiz"
+            .stateStandards.SelectedIndex = 0
+            Assert.AreEqual("Adding and subtracting integer qui Standard 7.NS.1", .title.Text)
         End With
     End Sub
 End Class
