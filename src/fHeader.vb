@@ -82,7 +82,7 @@ Public Class fHeader
 
     Private Sub addStandard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addStandard.Click
         ' Duplicates are not checked, so the same standard can be added twice.
-        If newStandard.Text = "" Then
+        If newStandard.Text = "" Or newStandard.Text = "Type here to add." Then
             MsgBox("You need to enter a standard.")
             newStandard.Focus()
         Else
