@@ -335,9 +335,9 @@ Public Class fPreview
         numQuest.Text = twoTermsCount.Value + threeTermsCount.Value + fourTermsCount.Value + fiveTermsCount.Value
 
         ' Each count tops out at 50, and their sum is held at 99 or less. If a change makes the
-        ' total 100, that counter steps back by one, for example 50 + 50 becomes 49 + 50. The
-        ' decrement re-enters this handler and recomputes numQuest.
-        If Val(numQuest.Text) = 100 Then
+        ' total 100 or more, that counter steps back by one, for example 50 + 50 becomes 49 + 50.
+        ' The decrement re-enters this handler and recomputes numQuest, until the total is 99.
+        If Val(numQuest.Text) >= 100 Then
             twoTermsCount.Value -= 1
         End If
     End Sub
@@ -345,7 +345,7 @@ Public Class fPreview
     Private Sub threeTermsCount_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles threeTermsCount.ValueChanged
         numQuest.Text = twoTermsCount.Value + threeTermsCount.Value + fourTermsCount.Value + fiveTermsCount.Value
 
-        If Val(numQuest.Text) = 100 Then
+        If Val(numQuest.Text) >= 100 Then
             threeTermsCount.Value -= 1
         End If
     End Sub
@@ -353,7 +353,7 @@ Public Class fPreview
     Private Sub fourTermsCount_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fourTermsCount.ValueChanged
         numQuest.Text = twoTermsCount.Value + threeTermsCount.Value + fourTermsCount.Value + fiveTermsCount.Value
 
-        If Val(numQuest.Text) = 100 Then
+        If Val(numQuest.Text) >= 100 Then
             fourTermsCount.Value -= 1
         End If
     End Sub
@@ -361,7 +361,7 @@ Public Class fPreview
     Private Sub fiveTermsCount_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fiveTermsCount.ValueChanged
         numQuest.Text = twoTermsCount.Value + threeTermsCount.Value + fourTermsCount.Value + fiveTermsCount.Value
 
-        If Val(numQuest.Text) = 100 Then
+        If Val(numQuest.Text) >= 100 Then
             fiveTermsCount.Value -= 1
         End If
     End Sub
