@@ -9,7 +9,7 @@ Public Sub save(ByVal saveType As Integer)
         wsName = fHeader.title.Text
 
     End If
-    saveFile.Filter = "Print Document File (*.pdf)|*.pdf|File (*)|*|All Files (*.*)|*.*)"
+    saveFile.Filter = "Print Document File (*.pdf)|*.pdf|File (*)|*|All Files (*.*)|*.*"
 
     saveFile.InitialDirectory = Environ("userprofile") + "\Desktop"
 
@@ -40,9 +40,9 @@ Public Sub save(ByVal saveType As Integer)
                 ' Answers are appended to the question box so one PDF holds both.
                 fPreview.questionPreview.AppendText(fPreview.answerPreview.Text)
 
-                ' The last four characters are always cut from the chosen name. Example: quiz.pdf
-                ' becomes quiz, then quiz.pdf for one page or quiz 3.pdf for page 3.
-                tempName = LTrim(saveFile.FileName.Remove(Len(tempName) - 4, 4))
+                ' The extension, if any, is cut from the chosen name. Example: quiz.pdf becomes
+                ' quiz, then quiz.pdf for one page or quiz 3.pdf for page 3.
+                tempName = LTrim(System.IO.Path.ChangeExtension(saveFile.FileName, Nothing))
 
                 If saveType = 1 Then
 
