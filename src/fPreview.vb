@@ -236,8 +236,8 @@ Public Class fPreview
         saveAllButton.Enabled = False
         preview.Enabled = False
         ' A change in the number of forms invalidates anything already generated. Print, save and
-        ' preview stay off until Generate is run again.
-        generateForms.Enabled = IIf(Val(numQuest.Text) > 0, True, False)
+        ' preview stay off until Generate is run again, which needs problems and a number of forms.
+        generateForms.Enabled = IIf(Val(numQuest.Text) > 0 And Val(numForms.Text) > 0, True, False)
         clear.Enabled = False
 
         ' With more than one form, question shuffling is forced on so the versions differ. Answer
@@ -389,7 +389,7 @@ Public Class fPreview
     End Sub
 
     Private Sub numQuest_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numQuest.TextChanged
-        generateForms.Enabled = IIf(Val(numQuest.Text) > 0, True, False)
+        generateForms.Enabled = IIf(Val(numQuest.Text) > 0 And Val(numForms.Text) > 0, True, False)
 
         If Val(numQuest.Text) = 99 Then
             warnings.Text = "99 is the maximum amount of" & vbLf & "problems for a worksheet."

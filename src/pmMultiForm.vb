@@ -27,8 +27,8 @@ Dim tempAnswer As Decimal
 Public Sub multiForm()
     Dim a As Integer = 0
 
-    ' The number is read from the box's text, picked or typed. Val yields 0 for empty or
-    ' non-numeric text, and then no form is built, though the first form is still requested below.
+    ' The number is read from the box's text, picked or typed. Generate stays off while the text
+    ' holds no number, as Val would yield 0 and no form would be built.
     numberOfForms = Val(fPreview.numForms.Text) ' Picking number of forms
 
     For i As Integer = 0 To numberOfForms - 1

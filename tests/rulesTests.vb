@@ -126,6 +126,11 @@ Public Class rulesTests
             .generateForms.PerformClick()
             Assert.AreEqual(3, .pageNum.Maximum)
             Assert.AreEqual(3, WindowsApplication1.pmMultiForm.numberOfForms)
+            ' An emptied box gives no number of forms, so Generate stays off, whatever the counts.
+            typed.Text = ""
+            Assert.IsFalse(.generateForms.Enabled)
+            .twoTermsCount.Value = 2
+            Assert.IsFalse(.generateForms.Enabled)
         End With
     End Sub
 End Class
