@@ -34,9 +34,9 @@ Public Class fHeader
         My.Settings.keepDandP = DandP.CheckState
         ' The stored list is cleared before refilling, so removed standards do not come back.
         My.Settings.comboBoxCollection.Clear()
-        Dim moosi As String
-        For Each moosi In stateStandards.Items
-            My.Settings.comboBoxCollection.Add(moosi)
+        Dim item As String
+        For Each item In stateStandards.Items
+            My.Settings.comboBoxCollection.Add(item)
         Next
         My.Settings.Save()
     End Sub
@@ -97,7 +97,7 @@ Public Class fHeader
         newStandard.Clear()
     End Sub
 
-    Private Sub RemovToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveStandardToolStripMenuItem.Click
+    Private Sub RemoveStandardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveStandardToolStripMenuItem.Click
         ' The last remaining standard cannot be removed.
         If stateStandards.Items.Count > 1 Then
             If stateStandards.SelectedIndex >= 0 AndAlso MsgBox("Are you sure you want to delete this standard?", vbYesNo) = MsgBoxResult.Yes Then

@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 Public Class fPreview
 
-    Dim pdfClass As New library.printRTB
+    Dim printClass As New library.printRTB
 
     Private Sub fPreview_close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         ' Save writes these assigned values together with the ones kept in settings by the data
@@ -101,11 +101,11 @@ Public Class fPreview
                         ' Other sizes keep their ratio to 12 points: 7/12 for questions and 7.5/12
                         ' for answers. A 14-point run becomes about 8.17 points in the question
                         ' view and 8.75 in the answer view.
-                        Dim newfonts As Decimal = (fonts.Size * IIf(rtbNumber = 0, 7, 7.5)) / 12
+                        Dim newSize As Decimal = (fonts.Size * IIf(rtbNumber = 0, 7, 7.5)) / 12
                         If rtbNumber = 0 Then
-                            userViewQuestions.SelectionFont = New Font(fonts.Name, newfonts, fonts.Style)
+                            userViewQuestions.SelectionFont = New Font(fonts.Name, newSize, fonts.Style)
                         Else
-                            userViewAnswers.SelectionFont = New Font(fonts.Name, newfonts, fonts.Style)
+                            userViewAnswers.SelectionFont = New Font(fonts.Name, newSize, fonts.Style)
                         End If
                     End If
                 End If
@@ -188,8 +188,8 @@ Public Class fPreview
 
         If (PrintDialog1.ShowDialog() = DialogResult.OK) Then
             Dim pdGo As New PrintDocument
-            ' This local instance is used for the print job instead of the form-level pdfClass.
-            Dim pdfClass As New library.printRTB
+            ' This local instance is used for the print job instead of the form-level printClass.
+            Dim printClass As New library.printRTB
 
             pdGo.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
             ' PrintDocument margins are in hundredths of an inch, so 50 gives half an inch on each
@@ -199,10 +199,10 @@ Public Class fPreview
             pdGo.DefaultPageSettings.Margins.Left = 50
             pdGo.DefaultPageSettings.Margins.Right = 50
 
-            pdfClass.Font = questionPreview.Font
-            pdfClass.Rtf = questionPreview.Rtf
+            printClass.Font = questionPreview.Font
+            printClass.Rtf = questionPreview.Rtf
 
-            pdfClass.PrintRichTextContents(pdGo)
+            printClass.PrintRichTextContents(pdGo)
         End If
 
         ' This runs whether or not the print dialog was confirmed.
@@ -230,7 +230,7 @@ Public Class fPreview
         End If
     End Sub
 
-    Private Sub numForms_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles numForms.TextChanged
+    Private Sub numForms_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numForms.TextChanged
         printFile.Enabled = False
         saveOneOnly.Enabled = False
         saveAllButton.Enabled = False
