@@ -397,11 +397,11 @@ Public Class fPreview
             warnings.Text = "No messages."
         End If
 
-        If Val(numQuest.Text) > Convert.ToDouble(maxProblems.Value) Then
+        If Val(numQuest.Text) > maxProblems.Value Then
             ' Pages needed for the questions. For example, 20 questions at 14 per page gives
             ' ceiling(20 / 14) = 2, and 28 gives 2.
-            totalPagez.Text = Math.Ceiling(Val(numQuest.Text) / Convert.ToDouble(maxProblems.Value))
-        ElseIf Val(numQuest.Text) > 0 And Val(numQuest.Text) <= Convert.ToDouble(maxProblems.Value) Then
+            totalPagez.Text = Math.Ceiling(Val(numQuest.Text) / maxProblems.Value)
+        ElseIf Val(numQuest.Text) > 0 And Val(numQuest.Text) <= maxProblems.Value Then
             totalPagez.Text = "1"
         Else
             totalPagez.Text = "0"
@@ -443,7 +443,7 @@ Public Class fPreview
             End If
         End If
 
-        lastNumber = Convert.ToInt32(maxProblems.Value)
+        lastNumber = maxProblems.Value
 
     End Sub
 

@@ -14,7 +14,6 @@ Module pmCreateForm
         Dim instructionCheck As Boolean
         Dim lineSpacing As Integer
         Dim numQues As Integer
-        Dim linesPerQuestion As Integer
         Dim numCols As Integer
         Dim vCalibrationLines As Integer
         Dim col1ProblemIndex As Integer
@@ -27,8 +26,7 @@ Module pmCreateForm
             totalPageLines = IIf(.saveOneOnly.Enabled, 56, 60)
             ' A multiple-choice row takes six lines: the problem, a blank line and four choices.
             lineSpacing = IIf(.multChoice.Checked, 6, 1)
-            numQues = CInt(.maxProblems.Value)
-            linesPerQuestion = IIf(.multChoice.Checked, 14, 30)
+            numQues = .maxProblems.Value
             If fHeader.DandP.Checked Then
                 .questionPreview.AppendText("Date:___/___/______    Period:___" & Space(12) & "Name:______________________" & vbLf & vbLf)
             Else

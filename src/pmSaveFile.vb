@@ -31,8 +31,6 @@ Public Sub save(ByVal saveType As Integer)
 
                 fPreview.Cursor = Cursors.WaitCursor
 
-                tempName = saveFile.FileName
-
                 fPreview.questionPreview.Clear()
                 fPreview.answerPreview.Clear()
                 ' Pages count from 1 and forms from 0.
