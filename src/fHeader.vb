@@ -50,9 +50,9 @@ Public Class fHeader
             ' Setting Text from code is not limited by MaxLength, so a joined title that would pass 50
             ' characters, its joining space counted, keeps only as much of the old title as leaves
             ' room for the standard.
-            overlength = IIf(Len(dummyTitle) + Len(stateStandards.Text) >= 50, 50 - Len(dummyTitle) + Len(stateStandards.Text), 0)
+            overlength = IIf(Len(dummyTitle) + Len(stateStandards.Text) >= title.MaxLength, title.MaxLength - Len(dummyTitle) + Len(stateStandards.Text), 0)
             If overlength > 0 Then
-                title.Text = dummyTitle.Substring(0, 50 - Len(stateStandards.Text) - 1) + " " + stateStandards.Text
+                title.Text = dummyTitle.Substring(0, title.MaxLength - Len(stateStandards.Text) - 1) + " " + stateStandards.Text
             Else : title.Text = dummyTitle + " " & stateStandards.SelectedItem
             End If
         End If
@@ -110,12 +110,12 @@ Public Class fHeader
     End Sub
 
     Private Sub instructions_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles instructions.TextChanged
-        ' Must match MaxLength of 75; with 20 characters typed this shows 55.
-        instructionCount.Text = 75 - Len(instructions.Text)
+        ' With 20 characters typed this shows 55.
+        instructionCount.Text = instructions.MaxLength - Len(instructions.Text)
     End Sub
 
     Private Sub title_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles title.TextChanged
-        titleCount.Text = 50 - Len(title.Text)
+        titleCount.Text = title.MaxLength - Len(title.Text)
     End Sub
 
    

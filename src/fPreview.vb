@@ -276,7 +276,7 @@ Public Class fPreview
 
         ' Maximum is set before Value so that the Value assigned next is always within range.
         maxProblems.Maximum = IIf(multChoice.Checked = True, 14, 30)
-        maxProblems.Value = IIf(multChoice.Checked = True, 14, 30)
+        maxProblems.Value = maxProblems.Maximum
 
         If multChoice.Checked = True Then
             openEnded.Checked = False

@@ -211,7 +211,7 @@ Module pmCreateForm
                 index = vCalibrationLines + i
                 If .saveOneOnly.Enabled = True Then
                     ' A form feed starts the next printed page.
-                    .questionPreview.AppendText(ChrW(12))
+                    .questionPreview.AppendText(vbFormFeed)
                 End If
                 If totalPages = 1 Then
                     .questionPreview.AppendText(IIf(.separator.Checked = True, vbLf & vbLf, vbLf))
