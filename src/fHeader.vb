@@ -62,7 +62,7 @@ Public Class fHeader
     ''' <summary>
     ''' The combo box is sorted, so items come back in sorted order whatever order was saved.
     ''' </summary>
-    Private Sub header_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub fHeader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim item As String
         For Each item In My.Settings.comboBoxCollection
             stateStandards.Items.Add(item)
